@@ -1,0 +1,3 @@
+Public Class frmAbout2
+    Inherits System.Windows.Forms.Form
+End Class

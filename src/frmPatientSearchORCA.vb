@@ -1,0 +1,3 @@
+Public Class frmPatientSearchORCA
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,20 @@
+' Stand-in for the maker's WakoCombBoxEx control library (not to be had): a ComboBox that takes
+' OnBackColor while it has the focus and OutBackColor when it loses it.
+Namespace WakoCombBoxEx
+    Public Class WakoComboBoxEx
+        Inherits System.Windows.Forms.ComboBox
+
+        Public Property OnBackColor As System.Drawing.Color = System.Drawing.Color.LemonChiffon
+        Public Property OutBackColor As System.Drawing.Color = System.Drawing.Color.White
+
+        Protected Overrides Sub OnEnter(ByVal e As System.EventArgs)
+            Me.BackColor = OnBackColor
+            MyBase.OnEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnLeave(ByVal e As System.EventArgs)
+            Me.BackColor = OutBackColor
+            MyBase.OnLeave(e)
+        End Sub
+    End Class
+End Namespace
