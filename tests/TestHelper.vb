@@ -33,7 +33,7 @@ Public Module TestHelper
                                      If Not f.Modal OrElse seen.Contains(f) Then Continue For
                                      seen.Add(f)
                                      If f.GetType().Name = "MessageBoxForm" Then
-                                         Answered.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " & f.Text)
+                                         Answered.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f).ToString)
                                          f.DialogResult = messageResult
                                      ElseIf answer IsNot Nothing Then
                                          Answered.Add(f.Text)

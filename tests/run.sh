@@ -15,7 +15,7 @@ Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 & xvfb=$!
 sleep 1
 out=tests/bin/Release/net48
 mono "$(ls -d ~/.nuget/packages/nunit.consolerunner/3.16.3/tools)/nunit3-console.exe" $out/ORCAGroupReport.Tests.dll \
-  --inprocess --noheader --result=$out/TestResult.xml
+  --inprocess --noheader --result=$out/TestResult.xml "$@"
 rc=$?
 kill $xvfb
 python3 - $out/TestResult.xml <<'PY'
