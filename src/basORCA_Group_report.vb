@@ -187,9 +187,6 @@ Module basORCA_Group_report
                     End If
                     Application.DoEvents()
                 Loop
-                ' Replaces the count with the No of the last patient row read, which under this
-                ' sort is the highest No that has patients.
-                intReportGroupCount = intI
             End If
 
         Catch ex As Exception
@@ -254,7 +251,6 @@ Module basORCA_Group_report
                     End If
                     Application.DoEvents()
                 Loop
-                intReportGroupCount = intI
             End If
 
         Catch ex As Exception

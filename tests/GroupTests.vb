@@ -1,12 +1,14 @@
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class GroupTests
-    <Test>
-    Public Sub GroupsAreAddedEditedSearchedAndDeleted_Compact()
-        OpenNewGroupDatabase()
+    ''' <summary>Adds, searches, edits and deletes groups through frmMasterGroup, then reloads them.</summary>
+    Private Sub MaintainGroups(ByVal reload As Func(Of Integer))
         Using f As New frmMasterGroup
             CallPrivate(f, "frmMasterGroup_Load", f, EventArgs.Empty)
             f.txtCode.Text = "3" : f.txtName.Text = "北病棟"
             Click(f, "cmdAdd_Click")
+            f.txtSName.Text = "無い"
+            Click(f, "cmdSearch_Click")
+            Assert.AreEqual(0, f.dgvData.Rows.Count)
             f.txtCode.Text = "4" : f.txtName.Text = "南病棟"
             Click(f, "cmdAdd_Click")
             f.txtSName.Text = "北"
@@ -24,9 +26,30 @@ Public Class GroupTests
             Answering(Sub() Click(f, "cmdDelete_Click"), DialogResult.Yes)
             StringAssert.Contains("北病棟", Answered(0))
         End Using
-        Set_Report_Group_Data_Compact()
+        reload()
         Assert.AreEqual(1, intReportGroupCount)
         Assert.AreEqual("4", strReportGroupCode(1))
         Assert.AreEqual("東病棟", strReportGroupName(1))
+    End Sub
+
+    <Test>
+    Public Sub GroupsAreMaintained_Compact()
+        OpenNewGroupDatabase()
+        MaintainGroups(AddressOf Set_Report_Group_Data_Compact)
+    End Sub
+
+    <Test>
+    Public Sub GroupsAreMaintained_SQLServer()
+        OpenNewSqlServerDatabase()
+        MaintainGroups(AddressOf Set_Report_Group_Data)
+    End Sub
+
+    <Test>
+    Public Sub AFailingStatementIsReported()
+        OpenNewSqlServerDatabase()
+        Dim intRC As Integer
+        Answering(Sub() intRC = Execute_Query("DELETE FROM 無い表", 0))
+        Assert.AreEqual(-1, intRC)
+        StringAssert.Contains("無い表", Answered(0))
     End Sub
 End Class

@@ -5,6 +5,26 @@ Public Module TestData
     ''' (intDBType 0) the way frmMain_Load opens it.
     ''' </summary>
     Public Function OpenNewGroupDatabase() As String
+        intDBType = 0
+        strDBFileNameCE = NewGroupDatabaseFile()
+        strConnectionStringCE = Create_Connection_Compact()
+        DB_Open_Compact()
+        Return strDBFileNameCE
+    End Function
+
+    ''' <summary>
+    ''' A new group database opened as SQL Server (intDBType 1) through the stand-in that
+    ''' tests/run.sh starts on 127.0.0.1:14330.
+    ''' </summary>
+    Public Sub OpenNewSqlServerDatabase()
+        intDBType = 1
+        strDBServer = "127.0.0.1,14330" : strDBUser = "sa" : strDBPassword = "sa"
+        strDBFilename = NewGroupDatabaseFile()
+        strConnectionString = Create_Connection()
+        DB_Open_SQL()
+    End Sub
+
+    Private Function NewGroupDatabaseFile() As String
         Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "groups-" & Guid.NewGuid.ToString("N") & ".sdf")
         Dim strSchema As String = IO.File.ReadAllText(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "../../../../src/schema.sql"))
         Using conn As New Microsoft.Data.Sqlite.SqliteConnection("Data Source=" & strFile)
@@ -13,10 +33,6 @@ Public Module TestData
                 cmd.ExecuteNonQuery()
             End Using
         End Using
-        intDBType = 0
-        strDBFileNameCE = strFile
-        strConnectionStringCE = Create_Connection_Compact()
-        DB_Open_Compact()
         Return strFile
     End Function
 

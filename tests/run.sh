@@ -9,15 +9,18 @@ if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v 
   locale-gen >/dev/null
 fi
 export LANG=ja_JP.UTF-8 MONO_IOMAP=all DISPLAY=:97
-dotnet build tests/ORCAGroupReport.Tests.vbproj -c Release -v q -nologo 2>&1 | grep -E " error |rror\(s\)" | sort -u
+if ! (dotnet build tests/ORCAGroupReport.Tests.vbproj -c Release -v q -nologo && dotnet build stubs/TdsServer/TdsServer.vbproj -c Release -v q -nologo) > /tmp/orca-build.log 2>&1; then
+  grep -E " error " /tmp/orca-build.log | sort -u; echo "0 passed, 1 failed"; exit 1
+fi
 bash stubs/orca/setup.sh >/dev/null || echo "ORCA stand-in database not loaded"
 Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 & xvfb=$!
+mono stubs/TdsServer/bin/Release/net48/TdsServer.exe 14330 >/dev/null & tds=$!
 sleep 1
 out=tests/bin/Release/net48
 mono "$(ls -d ~/.nuget/packages/nunit.consolerunner/3.16.3/tools)/nunit3-console.exe" $out/ORCAGroupReport.Tests.dll \
   --inprocess --noheader --result=$out/TestResult.xml "$@"
 rc=$?
-kill $xvfb
+kill $xvfb $tds
 python3 - $out/TestResult.xml <<'PY'
 import sys, xml.etree.ElementTree as E
 try:

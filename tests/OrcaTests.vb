@@ -1,0 +1,59 @@
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class OrcaTests
+    <SetUp>
+    Public Sub OpenDatabases()
+        OpenNewGroupDatabase()
+        ConnectOrca()
+        strNowReportGroupCode = "3" : strNowReportGroupName = "北病棟"
+    End Sub
+
+    <Test>
+    Public Sub GroupPatientsAreListedAddedChangedAndDeleted()
+        Execute_Query_Compact("INSERT INTO グループ患者(No,患者番号,順番) VALUES (3,'00001',1)", 0)
+        Using f As New frmMasterGroupDetail
+            CallPrivate(f, "frmMasterGroupDetail_Load", f, EventArgs.Empty)
+            Assert.AreEqual("山田 太郎", f.dgvData.Rows(0).Cells(1).Value)
+            f.txtCode.Text = "12"
+            CallPrivate(f, "txtCode_LostFocus", f, EventArgs.Empty)
+            Assert.AreEqual("00012", f.txtCode.Text)
+            Assert.AreEqual("鈴木 一郎", f.lbName.Text)
+            f.txtOrderNum.Text = "2"
+            Click(f, "cmdAdd_Click")
+            f.dgvData.CurrentCell = f.dgvData.Rows(1).Cells(0)
+            Click(f, "cmdEdit_Click")
+            f.txtOrderNum.Text = "5"
+            Click(f, "cmdSave_Click")
+            f.dgvData.CurrentCell = f.dgvData.Rows(0).Cells(0)
+            Answering(Sub() Click(f, "cmdDelete_Click"), DialogResult.Yes)
+        End Using
+        Using f As New frmMasterGroupDetail
+            CallPrivate(f, "frmMasterGroupDetail_Load", f, EventArgs.Empty)
+            Assert.AreEqual(1, f.dgvData.Rows.Count)
+            Assert.AreEqual("00012", f.dgvData.Rows(0).Cells(0).Value)
+            Assert.AreEqual("鈴木 一郎", f.dgvData.Rows(0).Cells(1).Value)
+            Assert.AreEqual("5", f.dgvData.Rows(0).Cells(2).Value)
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub AnUnknownCodeIsReported()
+        Using f As New frmMasterGroupDetail
+            f.txtCode.Text = "99999"
+            Answering(Sub() CallPrivate(f, "txtCode_LostFocus", f, EventArgs.Empty))
+            Assert.AreEqual({"患者未登録です。"}, Answered.ToArray)
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub TheNameSearchFillsTheChosenCode()
+        Using f As New frmMasterGroupDetail
+            Answering(Sub() Click(f, "cmdSrearchName_Click"), answer:=Sub(s As Form)
+                                                                           CallPrivate(s, "frmPatientSearchORCA_Load", s, EventArgs.Empty)
+                                                                           CType(s, frmPatientSearchORCA).txtSName.Text = "スズキ"
+                                                                           Click(s, "cmdSearch_Click")
+                                                                           Click(s, "cmdSelect_Click")
+                                                                       End Sub)
+            Assert.AreEqual("00012", f.txtCode.Text)
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,55 @@
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class SettingsTests
+    <Test>
+    Public Sub DatabaseSettingsSavedAreReadBack()
+        IO.File.Delete(Get_SysIniPath())
+        intDBType = 0 : strDBServer = "" : strDBFilename = "" : strDBUser = "" : strDBPassword = "" : strDBFileNameCE = ""
+        Using f As New frmOptionDB3
+            CallPrivate(f, "frmOptionDB3_Load", f, EventArgs.Empty)
+            Assert.IsTrue(f.rdoCompact.Checked)
+            f.rdoSQLServer.Checked = True
+            f.txtDBServer.Text = "127.0.0.1,1433"
+            f.txtDBFilename.Text = "C:\data\groups.mdf"
+            f.txtDBUser.Text = "sa"
+            f.txtDBPassword.Text = "pass"
+            f.txtDBFileNameCE.Text = "/tmp/groups.sdf"
+            Click(f, "cmdSave_Click")
+        End Using
+        intDBType = 0 : strDBServer = "" : strDBFilename = "" : strDBUser = "" : strDBPassword = "" : strDBFileNameCE = ""
+        Get_Sys_DBType() : Get_SysADO() : Get_Sys_Compact()
+        Assert.AreEqual(1, intDBType)
+        Assert.AreEqual("127.0.0.1,1433", strDBServer)
+        Assert.AreEqual("C:\data\groups.mdf", strDBFilename)
+        Assert.AreEqual("sa", strDBUser)
+        Assert.AreEqual("pass", strDBPassword)
+        Assert.AreEqual("/tmp/groups.sdf", strDBFileNameCE)
+    End Sub
+
+    <Test>
+    Public Sub OrcaSettingsSavedAreReadBack()
+        IO.File.Delete(Get_SysIniPath())
+        Get_Sys_ORCA2()
+        Using f As New frmORCASetting2_2
+            CallPrivate(f, "frmORCASetting2_2_Load", f, EventArgs.Empty)
+            Assert.AreEqual("5432", f.txtORCAPort.Text)
+            f.txtORCAIPAddress.Text = "192.168.1.10"
+            f.txtORCAPort.Text = "5433"
+            f.txtORCADBName.Text = "orca"
+            f.txtORCAUser.Text = "orca"
+            f.txtORCAPassword.Text = "secret"
+            f.txtORCAKanjyaCodeLength.Text = "7"
+            Click(f, "cmdSave_Click")
+        End Using
+        strORCAIPAddress = "" : strORCAPort = "" : strORCAPassword = "" : intORCAKanjyaCodeLength = 0
+        Get_Sys_ORCA2()
+        Assert.AreEqual("192.168.1.10", strORCAIPAddress)
+        Assert.AreEqual("5433", strORCAPort)
+        Assert.AreEqual("secret", strORCAPassword)
+        Assert.AreEqual(7, intORCAKanjyaCodeLength)
+    End Sub
+
+    <Test>
+    Public Sub ManualIsBesideTheProgram()
+        Assert.IsTrue(IO.File.Exists(Get_AppPath() & "/manual.pdf"))
+    End Sub
+End Class
