@@ -206,7 +206,12 @@ Public Class frmMain
         frmAbout2.Dispose()
     End Sub
     Private Sub mnuHelpManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpManual.Click
-        Process.Start(Get_AppPath2() & "\manual.pdf")
+        Try
+            Process.Start(Get_AppPath2() & "\manual.pdf")
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono opens no document by itself: the desktop's opener (xdg-open) does.
+            Process.Start("xdg-open", """" & System.IO.Path.Combine(Get_AppPath2(), "manual.pdf") & """")
+        End Try
     End Sub
     Private Sub mnuToolDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolDB.Click
         Dim frmOptionDB3 As New frmOptionDB3

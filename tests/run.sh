@@ -2,11 +2,15 @@
 # Installs what is needed, builds, starts the stand-ins and runs the tests under Mono and Xvfb.
 # Ends with a line "N passed, N failed".
 cd "$(dirname "$0")/.."
-if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v sqlite3 >/dev/null || ! locale -a | grep -qi ja_JP.utf8; then
-  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-complete xvfb xdotool \
-    imagemagick fonts-noto-cjk xdg-utils sqlite3 libsqlite3-0 locales postgresql-15 >/dev/null
+if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v sqlite3 >/dev/null || ! command -v mupdf >/dev/null \
+   || ! locale -a | grep -qi ja_JP.utf8 || ! fc-match "MS UI Gothic" | grep -q IPAGothic; then
+  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-complete xvfb xdotool imagemagick \
+    fonts-noto-cjk fonts-ipafont-gothic xdg-utils mupdf sqlite3 libsqlite3-0 locales postgresql-15 >/dev/null
   sed -i 's/^# *ja_JP.UTF-8/ja_JP.UTF-8/' /etc/locale.gen; grep -q '^ja_JP.UTF-8' /etc/locale.gen || echo "ja_JP.UTF-8 UTF-8" >> /etc/locale.gen
   locale-gen >/dev/null
+  # The forms are laid out for MS UI Gothic: IPAGothic has its metrics.
+  printf '<?xml version="1.0"?>\n<!DOCTYPE fontconfig SYSTEM "fonts.dtd">\n<fontconfig><alias binding="same"><family>MS UI Gothic</family><accept><family>IPAGothic</family></accept></alias></fontconfig>\n' \
+    > /etc/fonts/conf.d/60-ms-ui-gothic.conf
 fi
 export LANG=ja_JP.UTF-8 MONO_IOMAP=all DISPLAY=:97
 if ! (dotnet build tests/ORCAGroupReport.Tests.vbproj -c Release -v q -nologo && dotnet build stubs/TdsServer/TdsServer.vbproj -c Release -v q -nologo) > /tmp/orca-build.log 2>&1; then

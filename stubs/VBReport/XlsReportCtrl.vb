@@ -81,7 +81,7 @@ Namespace VBReport.XlsReportCtrl
         Public Function Preview() As String
             Print()
             Try
-                Process.Start(OutputFile)
+                Process.Start("xdg-open", """" & OutputFile & """")
             Catch ex As Exception
                 System.Windows.Forms.MessageBox.Show("プレビューを開けません。" & vbCrLf & OutputFile, "プレビュー")
             End Try
