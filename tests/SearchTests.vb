@@ -43,6 +43,7 @@ Public Class SearchTests
             Assert.AreEqual({"3-北病棟"}, f.cmbGroup.Items.Cast(Of String).ToArray)
             Assert.AreEqual(ConnectionState.Open, NpgsqlConn.State)
             Assert.AreEqual(Date.Today.ToString("yyyy/MM/01"), f.txtSDay1.Text)
+            Assert.IsTrue(f.mnuHelpManual.Enabled)
             Click(f, "cmdEnd_Click")
             Assert.IsFalse(f.Visible)
         End Using

@@ -47,9 +47,4 @@ Public Class SettingsTests
         Assert.AreEqual("secret", strORCAPassword)
         Assert.AreEqual(7, intORCAKanjyaCodeLength)
     End Sub
-
-    <Test>
-    Public Sub ManualIsBesideTheProgram()
-        Assert.IsTrue(IO.File.Exists(Get_AppPath() & "/manual.pdf"))
-    End Sub
 End Class

@@ -8,10 +8,7 @@ Namespace System.Data.SqlServerCe
 
     Public Enum ResultSetOptions
         None = 0
-        Updatable = 1
         Scrollable = 2
-        Sensitive = 4
-        Insensitive = 8
     End Enum
 
     Public Class SqlCeException
@@ -35,12 +32,6 @@ Namespace System.Data.SqlServerCe
             Next
             Inner = New SqliteConnection(New SqliteConnectionStringBuilder() With {.DataSource = file, .Mode = SqliteOpenMode.ReadWrite}.ToString)
         End Sub
-
-        Public ReadOnly Property State As ConnectionState
-            Get
-                Return Inner.State
-            End Get
-        End Property
 
         Public Sub Open()
             Try
@@ -163,10 +154,6 @@ Namespace System.Data.SqlServerCe
 
         Public Function GetName(ByVal ordinal As Integer) As String
             Return rdr.GetName(ordinal)
-        End Function
-
-        Public Function GetFieldType(ByVal ordinal As Integer) As Global.System.Type
-            Return rdr.GetFieldType(ordinal)
         End Function
 
         Public Sub Close()
