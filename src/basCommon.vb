@@ -10,19 +10,11 @@ Module basCommon
     Public Function GetPrivateProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, _
             ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
         Dim strValue As String = lpDefault
-        Dim strSection As String = ""
         If System.IO.File.Exists(lpFileName) Then
-            For Each strLine As String In System.IO.File.ReadAllLines(lpFileName, System.Text.Encoding.Default)
-                Dim strW As String = strLine.Trim
-                If strW.StartsWith("[") AndAlso strW.EndsWith("]") Then
-                    strSection = strW.Substring(1, strW.Length - 2).Trim
-                ElseIf String.Compare(strSection, lpAppName, True) = 0 AndAlso strW.IndexOf("=") > 0 Then
-                    If String.Compare(strW.Substring(0, strW.IndexOf("=")).Trim, lpKeyName, True) = 0 Then
-                        strValue = strW.Substring(strW.IndexOf("=") + 1).Trim
-                        Exit For
-                    End If
-                End If
-            Next
+            Dim strLines As String() = System.IO.File.ReadAllLines(lpFileName, System.Text.Encoding.Default)
+            Dim intSectionEnd As Integer
+            Dim intKey As Integer = Find_IniKey(strLines, lpAppName, lpKeyName, intSectionEnd)
+            If intKey >= 0 Then strValue = strLines(intKey).Substring(strLines(intKey).IndexOf("=") + 1).Trim
         End If
         If strValue.Length > nSize - 1 Then strValue = strValue.Substring(0, nSize - 1)
         lpReturnedString.Length = 0
@@ -37,36 +29,45 @@ Module basCommon
     Public Function WritePrivateProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpString As String, _
             ByVal lpFileName As String) As Integer
         Dim lstLines As New List(Of String)
-        Dim strSection As String = ""
-        Dim intSectionEnd As Integer = -1
         Try
             If System.IO.File.Exists(lpFileName) Then
                 lstLines.AddRange(System.IO.File.ReadAllLines(lpFileName, System.Text.Encoding.Default))
             End If
-            For intI As Integer = 0 To lstLines.Count - 1
-                Dim strW As String = lstLines(intI).Trim
-                If strW.StartsWith("[") AndAlso strW.EndsWith("]") Then
-                    strSection = strW.Substring(1, strW.Length - 2).Trim
-                ElseIf String.Compare(strSection, lpAppName, True) = 0 Then
-                    If strW.IndexOf("=") > 0 AndAlso String.Compare(strW.Substring(0, strW.IndexOf("=")).Trim, lpKeyName, True) = 0 Then
-                        lstLines(intI) = lpKeyName & "=" & lpString
-                        intSectionEnd = -2
-                        Exit For
-                    End If
-                End If
-                If String.Compare(strSection, lpAppName, True) = 0 AndAlso strW.Length > 0 Then intSectionEnd = intI + 1
-            Next
-            If intSectionEnd = -1 Then
-                lstLines.Add("[" & lpAppName & "]")
-                lstLines.Add(lpKeyName & "=" & lpString)
+            Dim intSectionEnd As Integer
+            Dim intKey As Integer = Find_IniKey(lstLines, lpAppName, lpKeyName, intSectionEnd)
+            If intKey >= 0 Then
+                lstLines(intKey) = lpKeyName & "=" & lpString
             ElseIf intSectionEnd >= 0 Then
                 lstLines.Insert(intSectionEnd, lpKeyName & "=" & lpString)
+            Else
+                lstLines.Add("[" & lpAppName & "]")
+                lstLines.Add(lpKeyName & "=" & lpString)
             End If
             System.IO.File.WriteAllLines(lpFileName, lstLines.ToArray, System.Text.Encoding.Default)
             Return 1
         Catch ex As Exception
             Return 0
         End Try
+    End Function
+
+    ''' <summary>
+    ''' The line of key in [section] of the ini lines, or -1. intSectionEnd is the line after the
+    ''' section's last non-blank line before the key, or -1 when there is no such section.
+    ''' </summary>
+    Private Function Find_IniKey(ByVal strLines As IList(Of String), ByVal strSectionName As String, ByVal strKey As String, ByRef intSectionEnd As Integer) As Integer
+        Dim strSection As String = ""
+        intSectionEnd = -1
+        For intI As Integer = 0 To strLines.Count - 1
+            Dim strW As String = strLines(intI).Trim
+            If strW.StartsWith("[") AndAlso strW.EndsWith("]") Then
+                strSection = strW.Substring(1, strW.Length - 2).Trim
+            ElseIf String.Compare(strSection, strSectionName, True) = 0 AndAlso strW.IndexOf("=") > 0 _
+                    AndAlso String.Compare(strW.Substring(0, strW.IndexOf("=")).Trim, strKey, True) = 0 Then
+                Return intI
+            End If
+            If String.Compare(strSection, strSectionName, True) = 0 AndAlso strW.Length > 0 Then intSectionEnd = intI + 1
+        Next
+        Return -1
     End Function
 #End Region
 
