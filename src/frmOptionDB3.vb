@@ -47,6 +47,9 @@ Public Class frmOptionDB3
         rdoSQLServer.Checked = (intDBType = 1)
         rdoCompact.Checked = (intDBType <> 1)
         rdoSQLServer_CheckedChanged(sender, e)
+        ' The start reads only the settings of the type in use: both are shown, so that 保存 keeps both.
+        Get_SysADO()
+        Get_Sys_Compact()
         txtDBServer.Text = strDBServer
         txtDBFilename.Text = strDBFilename
         txtDBUser.Text = strDBUser
