@@ -84,13 +84,16 @@ Module basDB
     ''' <summary>
     ''' intMode 1 runs a query and leaves its rows in sqlDataRdr (returns 0); 0 runs a statement and
     ''' returns the rows changed. The reader of the last query is closed first. A failure shows
-    ''' its message and returns -1.
+    ''' its message and returns -1. The values are passed as the parameters @p0, @p1, ...
     ''' </summary>
-    Public Function Execute_Query(ByVal strSQL As String, ByVal intMode As Integer) As Integer
+    Public Function Execute_Query(ByVal strSQL As String, ByVal intMode As Integer, ByVal ParamArray values As Object()) As Integer
         Try
             If sqlDataRdr IsNot Nothing AndAlso Not sqlDataRdr.IsClosed Then sqlDataRdr.Close()
             sqlDataRdr = Nothing
             Dim sqlCmd As New SqlClient.SqlCommand(strSQL, sqlConn)
+            For intI As Integer = 0 To values.Length - 1
+                sqlCmd.Parameters.AddWithValue("@p" & intI, values(intI))
+            Next
             If intMode = 1 Then
                 sqlDataRdr = sqlCmd.ExecuteReader()
                 Return 0
@@ -120,19 +123,23 @@ Module basDB
     End Function
 
     ''' <summary>Runs a statement (intMode 0) and returns the rows changed, or -1.</summary>
-    Public Function Execute_Query_Compact(ByVal strSQL As String, ByVal intMode As Integer) As Integer
-        Return Execute_Query_Compact2(strSQL, intMode)
+    Public Function Execute_Query_Compact(ByVal strSQL As String, ByVal intMode As Integer, ByVal ParamArray values As Object()) As Integer
+        Return Execute_Query_Compact2(strSQL, intMode, values)
     End Function
 
     ''' <summary>
     ''' intMode 1 runs a query and leaves its rows in SqlCeResultSet (returns 0); 0 runs a statement
-    ''' and returns the rows changed. A failure shows its message and returns -1.
+    ''' and returns the rows changed. A failure shows its message and returns -1. The values are
+    ''' passed as the parameters @p0, @p1, ...
     ''' </summary>
-    Public Function Execute_Query_Compact2(ByVal strSQL As String, ByVal intMode As Integer) As Integer
+    Public Function Execute_Query_Compact2(ByVal strSQL As String, ByVal intMode As Integer, ByVal ParamArray values As Object()) As Integer
         Try
             If SqlCeResultSet IsNot Nothing AndAlso Not SqlCeResultSet.IsClosed Then SqlCeResultSet.Close()
             SqlCeResultSet = Nothing
             Dim sqlCeCmd As New SqlServerCe.SqlCeCommand(strSQL, sqlCeConn)
+            For intI As Integer = 0 To values.Length - 1
+                sqlCeCmd.Parameters.AddWithValue("@p" & intI, values(intI))
+            Next
             If intMode = 1 Then
                 SqlCeResultSet = sqlCeCmd.ExecuteResultSet(SqlServerCe.ResultSetOptions.Scrollable)
                 Return 0

@@ -190,7 +190,8 @@ Module basORCA_Group_report
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Set_Report_Group_Data = -1
         End Try
         ' Runs after the Try, so the cursor is reset even when an exception has stopped the load
         ' with the arrays partly filled.
@@ -254,7 +255,8 @@ Module basORCA_Group_report
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Set_Report_Group_Data_Compact = -1
         End Try
         Cursor.Current = Cursors.Default
     End Function

@@ -97,8 +97,14 @@ Public Class frmMain
                 strKanjyaCode = strKanjyaCode & ",'" & CStr(strReportGrouppatientCode(intGCode, intI)).Replace("'", "''") & "'"
             End If
         Next
+        ' A group with no patients gives IN(NULL), which matches no row.
+        If strKanjyaCode.Length = 0 Then strKanjyaCode = "NULL"
         strKanjyaCode = " AND ptnum IN(" & strKanjyaCode & ")"
+        ' Off while loading: Set_Data lets clicks through (DoEvents), and a second search would
+        ' close the reader that the first is reading.
+        Me.cmdSearch.Enabled = False
         intRC = Set_Data(strSQLcmd & strSQLWhere & strKanjyaCode & strW)
+        Me.cmdSearch.Enabled = True
     End Sub
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -187,7 +193,7 @@ Public Class frmMain
         Catch ex As Exception
             ' Only a message that contains this text clears NpgsqlConnOpen. Other errors are just
             ' shown.
-            If ex.Message.IndexOf("接続の確立に失敗") > 0 Then
+            If ex.Message.IndexOf("接続の確立に失敗") >= 0 Then
                 MessageBox.Show("ORCAに接続できません。", "ORCA接続エラー", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Warning)
                 NpgsqlConnOpen = False
             Else
@@ -275,6 +281,8 @@ Public Class frmMain
             For intK = 1 To 10
                 intWGT(intK) = 0
             Next
+            ' The loop leaves intK at 11; the count of rows starts from 0.
+            intK = 0
             intRC = Execute_QueryNpgSQL(strWWSQL, 1)
             If Not (NpgsqlDataRdr Is Nothing OrElse NpgsqlDataRdr.HasRows = False) Then
                 '
@@ -338,6 +346,9 @@ Public Class frmMain
             Me.dgvData.Visible = True
             Cursor.Current = System.Windows.Forms.Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Warning)
+        Finally
+            ' An open reader keeps NpgsqlConn busy, and the patient name lookups would then fail.
+            If NpgsqlDataRdr IsNot Nothing Then NpgsqlDataRdr.Close()
         End Try
         Cursor.Current = System.Windows.Forms.Cursors.Default
         Return intRC

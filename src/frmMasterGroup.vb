@@ -4,6 +4,8 @@ Public Class frmMasterGroup
     ''' 0 means add mode and 1 means edit mode; it is set by cmdEdit and reset by cmdCancel.
     ''' </summary>
     Private intWEdit As Integer = 0
+    ''' <summary>The grid row that cmdEdit copied into the boxes; cmdSave writes back into it.</summary>
+    Private intWEditRow As Integer = 0
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Dim wRet As Integer, strWSQL As String, intRow As Integer
 
@@ -18,6 +20,8 @@ Public Class frmMasterGroup
         Else
             wRet = Execute_Query_Compact(sqlString & valuesString, 0)
         End If
+        ' A failed insert has shown its error; the grid and the boxes are left as they are.
+        If wRet < 0 Then Exit Sub
 
         With dgvData
             intRow = .Rows.Count()
@@ -89,6 +93,7 @@ Public Class frmMasterGroup
 
         With dgvData
             Dim intRow As Integer = dgvData.CurrentCellAddress.Y
+            intWEditRow = intRow
             txtCode.Text = .Rows(intRow).Cells(0).Value.ToString
             ' The number is locked while editing because cmdSave uses it as the WHERE key; only
             ' the name can change.
@@ -96,6 +101,8 @@ Public Class frmMasterGroup
             txtName.Text = .Rows(intRow).Cells(1).Value.ToString
         End With
 
+        ' Add stays off while editing, so the edited number is not inserted a second time.
+        cmdAdd.Enabled = False
         cmdCancel.Enabled = True
         cmdSave.Enabled = True
 
@@ -123,8 +130,8 @@ Public Class frmMasterGroup
                 Else
                     intRecCount = Execute_Query_Compact(sqlBuilder, 0)
                 End If
-                ' The grid row is removed whatever count the delete returns.
-                dgvData.Rows.RemoveAt(intRow)
+                ' The grid row is kept when the delete fails (-1).
+                If intRecCount >= 0 Then dgvData.Rows.RemoveAt(intRow)
             End If
         End If
 
@@ -138,7 +145,7 @@ Public Class frmMasterGroup
         Dim wRet As Integer, wCd As String, wWhere As String, wSet As String
         Dim intCurRow As Integer
 
-        intCurRow = dgvData.CurrentCellAddress.Y
+        intCurRow = intWEditRow
 
         wCd = txtCode.Text.Trim()
         wWhere = " WHERE No='" & wCd.Replace("'", "''") & "'"
@@ -151,6 +158,7 @@ Public Class frmMasterGroup
         Else
             wRet = Execute_Query_Compact2(wSet & wWhere, 0)
         End If
+        If wRet < 0 Then Exit Sub
 
         'グリッド更新
         With dgvData
@@ -289,6 +297,8 @@ Public Class frmMasterGroup
             dgvData.Visible = True
             System.Windows.Forms.Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If sqlDataRdr IsNot Nothing Then sqlDataRdr.Close()
         End Try
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
@@ -342,6 +352,8 @@ Public Class frmMasterGroup
             dgvData.Visible = True
             System.Windows.Forms.Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If SqlCeResultSet IsNot Nothing Then SqlCeResultSet.Close()
         End Try
 
         System.Windows.Forms.Cursor.Current = Cursors.Default

@@ -1,5 +1,7 @@
 Public Class frmMasterGroupDetail
     Dim intWEdit As Integer = 0
+    ' The grid row that cmdEdit copied into the boxes; cmdSave writes back into it.
+    Dim intWEditRow As Integer = 0
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
         Dim intResult As Integer
         Dim strWSQLA, strWSQLB As String
@@ -13,13 +15,14 @@ Public Class frmMasterGroupDetail
         End If
 
         strWSQLA = "INSERT INTO グループ患者(No,患者番号,順番)"
-        strWSQLB = " Values ('" & strNowReportGroupCode & "','" & txtCode.Text & "'," & strWOrderNum & ")"
+        strWSQLB = " Values (@p0,@p1,@p2)"
 
         If intDBType = 1 Then
-            intResult = Execute_Query(strWSQLA & strWSQLB, 0)
+            intResult = Execute_Query(strWSQLA & strWSQLB, 0, strNowReportGroupCode, txtCode.Text, strWOrderNum)
         Else
-            intResult = Execute_Query_Compact(strWSQLA & strWSQLB, 0)
+            intResult = Execute_Query_Compact(strWSQLA & strWSQLB, 0, strNowReportGroupCode, txtCode.Text, strWOrderNum)
         End If
+        If intResult < 0 Then Exit Sub
 
         With dgvData
             ii = .Rows.Count
@@ -59,6 +62,7 @@ Public Class frmMasterGroupDetail
 
         With dgvData
             Dim ii As Integer = dgvData.CurrentCellAddress.Y
+            intWEditRow = ii
             txtCode.Text = .Rows(ii).Cells(0).Value.ToString
             txtCode.Enabled = False
 
@@ -69,6 +73,7 @@ Public Class frmMasterGroupDetail
         End With
 
 
+        cmdAdd.Enabled = False
         cmdCancel.Enabled = True
         cmdSave.Enabled = True
     End Sub
@@ -95,13 +100,14 @@ Public Class frmMasterGroupDetail
         strWName = dgvData.Rows(ii).Cells(1).Value.ToString
 
         If MessageBox.Show("患者番号:" & strWCode & " " & strWName & " を削除しますか？", "削除確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-            strWSQL = "DELETE FROM グループ患者 WHERE No=" & strNowReportGroupCode & " AND 患者番号=" & strWCode
+            strWSQL = "DELETE FROM グループ患者 WHERE No=@p0 AND 患者番号=@p1"
 
             If intDBType = 1 Then
-                intResult = Execute_Query(strWSQL, 0)
+                intResult = Execute_Query(strWSQL, 0, strNowReportGroupCode, strWCode)
             Else
-                intResult = Execute_Query_Compact(strWSQL, 0)
+                intResult = Execute_Query_Compact(strWSQL, 0, strNowReportGroupCode, strWCode)
             End If
+            If intResult < 0 Then Exit Sub
 
             dgvData.Rows.RemoveAt(ii)
 
@@ -116,7 +122,7 @@ Public Class frmMasterGroupDetail
 
         strSQLA = ""
 
-        ii = dgvData.CurrentCellAddress.Y
+        ii = intWEditRow
 
         strWCode = txtCode.Text
 
@@ -126,14 +132,15 @@ Public Class frmMasterGroupDetail
             strWOrderNum = "1"
         End If
 
-        strSQLB = " WHERE No='" & strNowReportGroupCode & "' AND 患者番号=" & strWCode
-        strWSQLA = "UPDATE グループ患者 SET 順番=" & strWOrderNum
+        strSQLB = " WHERE No=@p1 AND 患者番号=@p2"
+        strWSQLA = "UPDATE グループ患者 SET 順番=@p0"
 
         If intDBType = 1 Then
-            intResult = Execute_Query(strWSQLA & strSQLA & strSQLB, 0)
+            intResult = Execute_Query(strWSQLA & strSQLA & strSQLB, 0, strWOrderNum, strNowReportGroupCode, strWCode)
         Else
-            intResult = Execute_Query_Compact(strWSQLA & strSQLA & strSQLB, 0)
+            intResult = Execute_Query_Compact(strWSQLA & strSQLA & strSQLB, 0, strWOrderNum, strNowReportGroupCode, strWCode)
         End If
+        If intResult < 0 Then Exit Sub
 
         With dgvData
             .Rows(ii).Cells(0).Value = txtCode.Text
@@ -202,6 +209,7 @@ Public Class frmMasterGroupDetail
             If intResult = 0 Then
                 lbName.Text = strORCAPatientName
             Else
+                lbName.Text = ""
                 MessageBox.Show("患者未登録です。", "患者チェック", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         Else
@@ -320,7 +328,8 @@ Public Class frmMasterGroupDetail
             dgvData.Visible = True
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-
+        Finally
+            If sqlDataRdr IsNot Nothing Then sqlDataRdr.Close()
         End Try
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -401,6 +410,8 @@ Public Class frmMasterGroupDetail
             dgvData.Visible = True
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If SqlCeResultSet IsNot Nothing Then SqlCeResultSet.Close()
         End Try
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

@@ -7,9 +7,12 @@ Public Class OrcaTests
         strNowReportGroupCode = "3" : strNowReportGroupName = "北病棟"
     End Sub
 
-    <Test>
-    Public Sub GroupPatientsAreListedAddedChangedAndDeleted()
-        Execute_Query_Compact("INSERT INTO グループ患者(No,患者番号,順番) VALUES (3,'00001',1)", 0)
+    <TestCase(False), TestCase(True)>
+    Public Sub GroupPatientsAreListedAddedChangedAndDeleted(ByVal onSqlServer As Boolean)
+        If onSqlServer Then OpenNewSqlServerDatabase()
+        ' A1: a code with a letter, which ORCA's patient numbers may have.
+        Dim strSQL As String = "INSERT INTO グループ患者(No,患者番号,順番) VALUES (3,'00001',1),(3,'A1',2)"
+        If onSqlServer Then Execute_Query(strSQL, 0) Else Execute_Query_Compact(strSQL, 0)
         Using f As New frmMasterGroupDetail
             CallPrivate(f, "frmMasterGroupDetail_Load", f, EventArgs.Empty)
             Assert.AreEqual("山田 太郎", f.dgvData.Rows(0).Cells(1).Value)
@@ -19,12 +22,23 @@ Public Class OrcaTests
             Assert.AreEqual("鈴木 一郎", f.lbName.Text)
             f.txtOrderNum.Text = "2"
             Click(f, "cmdAdd_Click")
-            f.dgvData.CurrentCell = f.dgvData.Rows(1).Cells(0)
+            f.txtCode.Text = "9" : f.txtOrderNum.Text = "9"
+            f.dgvData.CurrentCell = f.dgvData.Rows(2).Cells(0)
             Click(f, "cmdEdit_Click")
+            Assert.IsFalse(f.cmdAdd.Enabled)
             f.txtOrderNum.Text = "5"
             Click(f, "cmdSave_Click")
-            f.dgvData.CurrentCell = f.dgvData.Rows(0).Cells(0)
-            Answering(Sub() Click(f, "cmdDelete_Click"), DialogResult.Yes)
+            Answering(Sub()
+                          f.dgvData.CurrentCell = f.dgvData.Rows(1).Cells(0)
+                          Click(f, "cmdEdit_Click")
+                          f.txtOrderNum.Text = "6"
+                          Click(f, "cmdSave_Click")
+                          Click(f, "cmdDelete_Click")
+                          f.dgvData.CurrentCell = f.dgvData.Rows(0).Cells(0)
+                          Click(f, "cmdDelete_Click")
+                      End Sub, DialogResult.Yes)
+            ' Only the two questions: no database error.
+            Assert.AreEqual(2, Answered.Count)
         End Using
         Using f As New frmMasterGroupDetail
             CallPrivate(f, "frmMasterGroupDetail_Load", f, EventArgs.Empty)

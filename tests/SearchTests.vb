@@ -74,6 +74,17 @@ Public Class SearchTests
     End Sub
 
     <Test>
+    Public Sub APeriodWithoutReceiptsLeavesORCAFreeForNameLookups()
+        Using f As frmMain = StartProgram()
+            f.cmbGroup.SelectedIndex = 0
+            f.txtSDay1.Value = #1/1/2020# : f.txtSDay2.Value = #1/31/2020#
+            Click(f, "cmdSearch_Click")
+            Assert.AreEqual("検索結果  0件", f.GroupBox2.Text)
+            Assert.AreEqual(0, ORCA_Get_PatientData("00001"))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub WithoutAGroupTheSearchAsksForOne()
         Using f As frmMain = StartProgram()
             Answering(Sub() Click(f, "cmdSearch_Click"))

@@ -78,6 +78,12 @@ Namespace System.Data.SqlServerCe
             cmd = New SqliteCommand(commandText, connection.Inner)
         End Sub
 
+        Public ReadOnly Property Parameters As SqliteParameterCollection
+            Get
+                Return cmd.Parameters
+            End Get
+        End Property
+
         Public Function ExecuteNonQuery() As Integer
             Try
                 Return cmd.ExecuteNonQuery()

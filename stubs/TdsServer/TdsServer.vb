@@ -1,7 +1,7 @@
 ' Stand-in for SQL Server (none runs here): a small TDS server over SQLite. It speaks the part of
-' TDS 7.x (MS-TDS) that System.Data.SqlClient uses for plain text commands: PRELOGIN (no
+' TDS 7.x (MS-TDS) that System.Data.SqlClient uses for text commands: PRELOGIN (no
 ' encryption), LOGIN7 (its AttachDbFilename field, or else its database name, is the database
-' file), SQL BATCH and ATTENTION. The SQL runs through the SqlServerCe stand-in, so the file is
+' file), SQL BATCH, RPC (sp_executesql, for text with NVARCHAR parameters) and ATTENTION. The SQL runs through the SqlServerCe stand-in, so the file is
 ' SQLite and all-digit text compares with numbers by value, as there.
 ' Usage: TdsServer [port]   (listens on 127.0.0.1 only; port 1433 by default)
 
@@ -45,9 +45,10 @@ Class Session
                     Case &H12 : PreLogin()
                     Case &H10 : Login(payload)
                     Case 1 : Batch(payload)
+                    Case 3 : Rpc(payload)
                     Case 6 : Done(&H20, 0)          ' ATTENTION: the answer is already sent
                     Case Else
-                        Fail("TDS message type " & type & " is not supported here (only SQL text without parameters)")
+                        Fail("TDS message type " & type & " is not supported here (only SQL text, with NVARCHAR parameters)")
                 End Select
                 Send()
             Loop
@@ -202,20 +203,73 @@ Class Session
         Return Encoding.Unicode.GetString(p, BitConverter.ToUInt16(p, at), BitConverter.ToUInt16(p, at + 2) * 2)
     End Function
 
-    ''' <summary>SQL BATCH: skips ALL_HEADERS, runs the UTF-16LE SQL text; a result with columns is
-    ''' sent as rows, otherwise a DONE with the number of rows changed.</summary>
+    ''' <summary>SQL BATCH: skips ALL_HEADERS, runs the UTF-16LE SQL text.</summary>
     Private Sub Batch(ByVal p As Byte())
         Dim skip As Integer = BitConverter.ToInt32(p, 0)
-        Dim sql As String = Encoding.Unicode.GetString(p, skip, p.Length - skip)
+        Execute(Encoding.Unicode.GetString(p, skip, p.Length - skip), New Dictionary(Of String, Object))
+    End Sub
+
+    ''' <summary>RPC: sp_executesql. After ALL_HEADERS, the procedure's id (or name) and option flags
+    ''' come its parameters: the SQL, the declarations of the rest (not needed here), then the
+    ''' values by name. Each is NVARCHAR: USHORT length, or PLP (total length, chunks up to a 0).</summary>
+    Private Sub Rpc(ByVal p As Byte())
+        Dim pos As Integer = BitConverter.ToInt32(p, 0)
+        Dim nameLen As Integer = BitConverter.ToUInt16(p, pos)
+        pos += If(nameLen = &HFFFF, 4, 2 + nameLen * 2) + 2
+        Dim sql As String = "", values As New Dictionary(Of String, Object), index As Integer = 0
+        While pos < p.Length
+            Dim name As String = Encoding.Unicode.GetString(p, pos + 1, p(pos) * 2)
+            pos += p(pos) * 2 + 2                                   ' name, status flags
+            If p(pos) <> &HE7 AndAlso p(pos) <> &HEF Then
+                Fail("Parameter type " & p(pos) & " is not supported here (only NVARCHAR)")
+                Return
+            End If
+            Dim plp As Boolean = BitConverter.ToUInt16(p, pos + 1) = &HFFFF
+            pos += 8                                                ' type, max length, collation
+            Dim text As New MemoryStream, isNull As Boolean
+            If plp Then
+                isNull = BitConverter.ToInt64(p, pos) = -1
+                pos += 8
+                Do Until isNull
+                    Dim n As Integer = BitConverter.ToInt32(p, pos)
+                    pos += 4 + n
+                    If n = 0 Then Exit Do
+                    text.Write(p, pos - n, n)
+                Loop
+            Else
+                Dim n As Integer = BitConverter.ToUInt16(p, pos)
+                isNull = n = &HFFFF
+                If Not isNull Then text.Write(p, pos + 2, n) : pos += n
+                pos += 2
+            End If
+            Dim value As Object = If(isNull, DBNull.Value, Encoding.Unicode.GetString(text.ToArray()))
+            If index = 0 Then
+                sql = value.ToString
+            ElseIf index > 1 Then
+                values(name) = value
+            End If
+            index += 1
+        End While
+        Execute(sql, values)
+    End Sub
+
+    ''' <summary>Runs the SQL with the values bound by name; a result with columns is sent as rows,
+    ''' otherwise a DONE with the number of rows changed.</summary>
+    Private Sub Execute(ByVal sql As String, ByVal values As Dictionary(Of String, Object))
         Try
-            Using cmd As New SqlCeCommand(sql, db), r As SqlCeDataReader = cmd.ExecuteReader()
-                If r.FieldCount > 0 Then
-                    SendRows(r)
-                ElseIf r.RecordsAffected >= 0 Then
-                    Done(&H10, r.RecordsAffected)
-                Else
-                    Done(0, 0)
-                End If
+            Using cmd As New SqlCeCommand(sql, db)
+                For Each kv As KeyValuePair(Of String, Object) In values
+                    cmd.Parameters.AddWithValue(kv.Key, kv.Value)
+                Next
+                Using r As SqlCeDataReader = cmd.ExecuteReader()
+                    If r.FieldCount > 0 Then
+                        SendRows(r)
+                    ElseIf r.RecordsAffected >= 0 Then
+                        Done(&H10, r.RecordsAffected)
+                    Else
+                        Done(0, 0)
+                    End If
+                End Using
             End Using
         Catch ex As Exception
             Fail(ex.Message)
