@@ -1,8 +1,9 @@
 ' Stand-in for SQL Server (none runs here): a small TDS server over SQLite. It speaks the part of
 ' TDS 7.x (MS-TDS) that System.Data.SqlClient uses for text commands: PRELOGIN (no
 ' encryption), LOGIN7 (its AttachDbFilename field, or else its database name, is the database
-' file), SQL BATCH, RPC (sp_executesql, for text with NVARCHAR parameters) and ATTENTION. The SQL runs through the SqlServerCe stand-in, so the file is
-' SQLite and all-digit text compares with numbers by value, as there.
+' file), SQL BATCH, RPC (sp_executesql, for text with NVARCHAR parameters) and ATTENTION. The
+' SQL runs through the SqlServerCe stand-in, so the file is SQLite and all-digit text compares
+' with numbers by value, as there.
 ' Usage: TdsServer [port]   (listens on 127.0.0.1 only; port 1433 by default)
 
 Module TdsServer
