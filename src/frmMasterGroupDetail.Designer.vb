@@ -32,7 +32,7 @@ Partial Class frmMasterGroupDetail
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.lbName = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.cmdSrearchName = New System.Windows.Forms.Button()
+        Me.cmdSearchName = New System.Windows.Forms.Button()
         Me.txtOrderNum = New WakoTextBoxEx.WakoTextBoxEx()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cmdSave = New System.Windows.Forms.Button()
@@ -122,7 +122,7 @@ Partial Class frmMasterGroupDetail
         '
         Me.GroupBox3.Controls.Add(Me.lbName)
         Me.GroupBox3.Controls.Add(Me.Label4)
-        Me.GroupBox3.Controls.Add(Me.cmdSrearchName)
+        Me.GroupBox3.Controls.Add(Me.cmdSearchName)
         Me.GroupBox3.Controls.Add(Me.txtOrderNum)
         Me.GroupBox3.Controls.Add(Me.Label2)
         Me.GroupBox3.Controls.Add(Me.cmdSave)
@@ -154,14 +154,14 @@ Partial Class frmMasterGroupDetail
         Me.Label4.Text = "患者名"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'cmdSrearchName
+        'cmdSearchName
         '
-        Me.cmdSrearchName.Location = New System.Drawing.Point(266, 11)
-        Me.cmdSrearchName.Name = "cmdSrearchName"
-        Me.cmdSrearchName.Size = New System.Drawing.Size(99, 41)
-        Me.cmdSrearchName.TabIndex = 19
-        Me.cmdSrearchName.Text = "氏名検索(&S)"
-        Me.cmdSrearchName.UseVisualStyleBackColor = True
+        Me.cmdSearchName.Location = New System.Drawing.Point(266, 11)
+        Me.cmdSearchName.Name = "cmdSearchName"
+        Me.cmdSearchName.Size = New System.Drawing.Size(99, 41)
+        Me.cmdSearchName.TabIndex = 19
+        Me.cmdSearchName.Text = "氏名検索(&S)"
+        Me.cmdSearchName.UseVisualStyleBackColor = True
         '
         'txtOrderNum
         '
@@ -305,7 +305,7 @@ Partial Class frmMasterGroupDetail
     Friend WithEvents lbNumber As System.Windows.Forms.Label
     Friend WithEvents txtOrderNum As WakoTextBoxEx.WakoTextBoxEx
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents cmdSrearchName As System.Windows.Forms.Button
+    Friend WithEvents cmdSearchName As System.Windows.Forms.Button
     Friend WithEvents lbName As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
 End Class

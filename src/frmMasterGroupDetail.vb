@@ -152,7 +152,7 @@ Public Class frmMasterGroupDetail
 
     End Sub
 
-    Private Sub cmdSrearchName_Click(sender As Object, e As EventArgs) Handles cmdSrearchName.Click
+    Private Sub cmdSearchName_Click(sender As Object, e As EventArgs) Handles cmdSearchName.Click
         Dim frmFindPatient As New frmPatientSearchORCA
 
         strNowORCAkanjyaCode = ""

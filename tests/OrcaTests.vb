@@ -61,7 +61,7 @@ Public Class OrcaTests
     <Test>
     Public Sub TheNameSearchFillsTheChosenCode()
         Using f As New frmMasterGroupDetail
-            Answering(Sub() Click(f, "cmdSrearchName_Click"), answer:=Sub(s As Form)
+            Answering(Sub() Click(f, "cmdSearchName_Click"), answer:=Sub(s As Form)
                                                                            CallPrivate(s, "frmPatientSearchORCA_Load", s, EventArgs.Empty)
                                                                            CType(s, frmPatientSearchORCA).txtSName.Text = "スズキ"
                                                                            Click(s, "cmdSearch_Click")
