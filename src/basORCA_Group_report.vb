@@ -91,10 +91,7 @@ Module basORCA_Group_report
         Dim rtn As Integer
         Dim sysINIPath As String
         Dim tempPath As String = Get_AppPath2()
-        Dim sysReadValue As New System.Text.StringBuilder
         '初期処理
-        '作成日時　初期処理
-        sysReadValue.Capacity = 256
         '一応、EXEと同じフォルダのものを使用
         If tempPath.EndsWith("\") = False Then
             tempPath = tempPath & "\"

@@ -6,12 +6,12 @@ Public Class frmMain
     Private Sub cmdOut_Click(sender As Object, e As EventArgs) Handles cmdOut.Click
         Dim strSFile As String
         Dim intRC As Integer
-        Dim strFilename = "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*"
+        Dim strFilter = "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*"
         If Me.dgvData.Rows.Count = 0 Then
             Exit Sub
         End If
         ' The current date is appended to the group text with no separator.
-        strSFile = Save_FileName("集計表 " & Me.cmbGroup.Text & Date.Today.ToString("yyyy-MM-dd"), Get_AppPath2, strFilename, "保存するファイル名")
+        strSFile = Save_FileName("集計表 " & Me.cmbGroup.Text & Date.Today.ToString("yyyy-MM-dd"), Get_AppPath2, strFilter, "保存するファイル名")
         ' An empty name means the dialog was cancelled. In that case nothing is written.
         If strSFile.Length > 0 Then
             intRC = DGV2CSV(Me.dgvData, strSFile)
@@ -65,7 +65,6 @@ Public Class frmMain
     End Sub
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
         Dim intRC As Integer
-        Dim strW As String = ""
         Dim strWDayStart As String = Me.txtSDay1.Text.Replace("/", "")
         Dim strWDayEnd As String = Me.txtSDay2.Text.Replace("/", "")
         If Me.cmbGroup.Text.Length = 0 Then
@@ -92,9 +91,9 @@ Public Class frmMain
         For intI = 1 To intReportGrouppatientCodeCount(intGCode)
             If intI = 1 Then
                 ' Doubling single quotes keeps each patient number a single SQL string literal.
-                strKanjyaCode = "'" & CStr(strReportGrouppatientCode(intGCode, intI)).Replace("'", "''") & "'"
+                strKanjyaCode = "'" & strReportGrouppatientCode(intGCode, intI).Replace("'", "''") & "'"
             Else
-                strKanjyaCode = strKanjyaCode & ",'" & CStr(strReportGrouppatientCode(intGCode, intI)).Replace("'", "''") & "'"
+                strKanjyaCode = strKanjyaCode & ",'" & strReportGrouppatientCode(intGCode, intI).Replace("'", "''") & "'"
             End If
         Next
         ' A group with no patients gives IN(NULL), which matches no row.
@@ -103,7 +102,7 @@ Public Class frmMain
         ' Off while loading: Set_Data lets clicks through (DoEvents), and a second search would
         ' close the reader that the first is reading.
         Me.cmdSearch.Enabled = False
-        intRC = Set_Data(strSQLcmd & strSQLWhere & strKanjyaCode & strW)
+        intRC = Set_Data(strSQLcmd & strSQLWhere & strKanjyaCode)
         Me.cmdSearch.Enabled = True
     End Sub
 
@@ -261,7 +260,6 @@ Public Class frmMain
         Dim intNyukin As Integer
         Dim intMisyu As Integer
         Dim strWork As String
-        Dim strWork2 As String = ""
         Try
             Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             '

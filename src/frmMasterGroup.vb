@@ -7,7 +7,7 @@ Public Class frmMasterGroup
     ''' <summary>The grid row that cmdEdit copied into the boxes; cmdSave writes back into it.</summary>
     Private intWEditRow As Integer = 0
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
-        Dim wRet As Integer, strWSQL As String, intRow As Integer
+        Dim wRet As Integer, intRow As Integer
 
         'グリッドへ新規登録データを追加
         Dim sqlString As String = "INSERT INTO グループ(No,名称)"
@@ -57,7 +57,6 @@ Public Class frmMasterGroup
 
     Private Sub cmdDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDetail.Click
         ''検索 検索結果患者表示
-        Dim strWSQL As String = ""
 
         'データが表示されていない場合、エラー表示し終了
         If dgvData.Rows.Count = 0 Then
@@ -171,8 +170,7 @@ Public Class frmMasterGroup
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
-        Dim wCount As Integer, w_str As String
-        Dim intWKey As Integer = 0
+        Dim wCount As Integer
         Dim strWSQL As String
         Dim wWhere As String = ""
 
@@ -185,7 +183,6 @@ Public Class frmMasterGroup
         ElseIf txtSName.Text.Length > 0 Then
             ' The name is matched as a prefix, so 山田 becomes LIKE '山田%'.
             wWhere = " WHERE 名称 Like '" & txtSName.Text.Trim().Replace("'", "''") & "%'"
-            intWKey = 1
         End If
 
         '一覧表示
@@ -244,9 +241,7 @@ Public Class frmMasterGroup
     ''' replaced at the end.
     ''' </summary>
     Private Function Set_Data(ByVal strWSQL As String) As Integer
-        Dim wret As Integer, iCols As Integer, iRowsMax As Integer, iRow As Integer, wTick As Integer
-        Dim intWKey As Integer, intWcode As Integer
-        Dim w_Code As String = "", w_Nam As String = ""
+        Dim iRowsMax As Integer, iRow As Integer
 
 
         Set_Data = -1
@@ -305,9 +300,7 @@ Public Class frmMasterGroup
     End Function
 
     Private Function Set_Data_Compact(ByVal strWSQL As String) As Integer
-        Dim wret As Integer, iCols As Integer, iRowsMax As Integer, iRow As Integer, wTick As Integer
-        Dim intWKey As Integer, intWcode As Integer
-        Dim w_Code As String = "", w_Nam As String = ""
+        Dim iRowsMax As Integer, iRow As Integer
 
 
         Set_Data_Compact = -1
@@ -338,8 +331,8 @@ Public Class frmMasterGroup
                         Do While SqlCeResultSet.Read() = True
                             iRowsMax = iRowsMax + 1
                             .Rows.Add()
-                            .Rows(iRowsMax).Cells(0).Value = (SqlCeResultSet("No")).ToString.Trim
-                            .Rows(iRowsMax).Cells(1).Value = (SqlCeResultSet("名称")).ToString.Trim
+                            .Rows(iRowsMax).Cells(0).Value = SqlCeResultSet("No").ToString.Trim
+                            .Rows(iRowsMax).Cells(1).Value = SqlCeResultSet("名称").ToString.Trim
                         Loop
                         .Visible = True
                     End With

@@ -92,9 +92,9 @@ Public Class frmMasterGroupDetail
             Exit Sub
         End If
 
-        Dim AA As Point
-        AA = dgvData.CurrentCellAddress
-        ii = AA.Y
+        Dim CellPos As Point
+        CellPos = dgvData.CurrentCellAddress
+        ii = CellPos.Y
 
         strWCode = dgvData.Rows(ii).Cells(0).Value.ToString
         strWName = dgvData.Rows(ii).Cells(1).Value.ToString
@@ -118,9 +118,7 @@ Public Class frmMasterGroupDetail
         Dim intResult, ii As Integer
         Dim strWSQLA As String
         Dim strWCode, strWOrderNum As String
-        Dim strSQLA, strSQLB As String
-
-        strSQLA = ""
+        Dim strSQLB As String
 
         ii = intWEditRow
 
@@ -136,9 +134,9 @@ Public Class frmMasterGroupDetail
         strWSQLA = "UPDATE グループ患者 SET 順番=@p0"
 
         If intDBType = 1 Then
-            intResult = Execute_Query(strWSQLA & strSQLA & strSQLB, 0, strWOrderNum, strNowReportGroupCode, strWCode)
+            intResult = Execute_Query(strWSQLA & strSQLB, 0, strWOrderNum, strNowReportGroupCode, strWCode)
         Else
-            intResult = Execute_Query_Compact(strWSQLA & strSQLA & strSQLB, 0, strWOrderNum, strNowReportGroupCode, strWCode)
+            intResult = Execute_Query_Compact(strWSQLA & strSQLB, 0, strWOrderNum, strNowReportGroupCode, strWCode)
         End If
         If intResult < 0 Then Exit Sub
 
@@ -256,19 +254,11 @@ Public Class frmMasterGroupDetail
 
     Private Function Set_Data(ByVal strWSQL As String) As Integer
         Dim intResult As Integer = -1
-        Dim ii, intWCount, intRecordCount As Integer
-        Dim intPage, intPageCount, intWWPage As Integer
-        intPage = 0
-        intPageCount = 0
-        intWCount = 0
-        intRecordCount = 0
-        Dim strWWCode, strWWPatientName As String
+        Dim ii As Integer
+        Dim intRow As Integer
+        intRow = 0
+        Dim strWWCode As String
         strWWCode = ""
-        strWWPatientName = ""
-
-        Dim intWStartPage, intWEndPage As Integer
-        intWStartPage = 0
-        intWEndPage = 0
 
         Try
             With dgvData
@@ -288,29 +278,28 @@ Public Class frmMasterGroupDetail
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
             If Not (sqlDataRdr Is Nothing OrElse sqlDataRdr.HasRows = False) Then
-                intPage = -1
-                intWWPage = 0
+                intRow = -1
 
                 With dgvData
                     .Visible = False
 
                     Do While sqlDataRdr.Read()
-                        intPage += 1
+                        intRow += 1
 
                         .Rows.Add()
 
-                        .Rows(intPage).Cells(0).Value = sqlDataRdr("患者番号").ToString.Trim()
+                        .Rows(intRow).Cells(0).Value = sqlDataRdr("患者番号").ToString.Trim()
                         strWWCode = sqlDataRdr("患者番号").ToString.Trim()
 
                         intResult = ORCA_Get_PatientData(strWWCode)
 
                         If intResult = 0 Then
-                            .Rows(intPage).Cells(1).Value = strORCAPatientName
+                            .Rows(intRow).Cells(1).Value = strORCAPatientName
                         Else
-                            .Rows(intPage).Cells(1).Value = ""
+                            .Rows(intRow).Cells(1).Value = ""
                         End If
 
-                        .Rows(intPage).Cells(2).Value = sqlDataRdr("順番").ToString.Trim()
+                        .Rows(intRow).Cells(2).Value = sqlDataRdr("順番").ToString.Trim()
 
                         Application.DoEvents()
                     Loop
@@ -339,19 +328,11 @@ Public Class frmMasterGroupDetail
 
     Private Function Set_Data_Compact(ByVal strWSQL As String) As Integer
         Dim intResult As Integer = -1
-        Dim ii, intWCount, intRecordCount As Integer
-        Dim intPage, intPageCount, intWWPage As Integer
-        intPage = 0
-        intPageCount = 0
-        intWCount = 0
-        intRecordCount = 0
-        Dim strWWCode, strWWPatientName As String
+        Dim ii As Integer
+        Dim intRow As Integer
+        intRow = 0
+        Dim strWWCode As String
         strWWCode = ""
-        strWWPatientName = ""
-
-        Dim intWStartPage, intWEndPage As Integer
-        intWStartPage = 0
-        intWEndPage = 0
 
         Try
 
@@ -372,29 +353,28 @@ Public Class frmMasterGroupDetail
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
             If Not (SqlCeResultSet Is Nothing OrElse SqlCeResultSet.HasRows = False) Then
-                intPage = -1
-                intWWPage = 0
+                intRow = -1
 
                 With dgvData
                     .Visible = False
 
                     Do While SqlCeResultSet.Read()
-                        intPage += 1
+                        intRow += 1
 
                         .Rows.Add()
 
-                        .Rows(intPage).Cells(0).Value = SqlCeResultSet("患者番号").ToString.Trim()
+                        .Rows(intRow).Cells(0).Value = SqlCeResultSet("患者番号").ToString.Trim()
                         strWWCode = SqlCeResultSet("患者番号").ToString.Trim()
 
                         intResult = ORCA_Get_PatientData(strWWCode)
 
                         If intResult = 0 Then
-                            .Rows(intPage).Cells(1).Value = strORCAPatientName
+                            .Rows(intRow).Cells(1).Value = strORCAPatientName
                         Else
-                            .Rows(intPage).Cells(1).Value = ""
+                            .Rows(intRow).Cells(1).Value = ""
                         End If
 
-                        .Rows(intPage).Cells(2).Value = SqlCeResultSet("順番").ToString.Trim()
+                        .Rows(intRow).Cells(2).Value = SqlCeResultSet("順番").ToString.Trim()
                     Loop
 
                     .Visible = True
