@@ -73,16 +73,12 @@ Module basCommon
 
     ''' <summary>The ini file beside the program, which Get_Sys reads.</summary>
     Public Function Get_SysIniPath() As String
-        Return Get_AppPath2() & "\" & Get_AppExeName2() & ".ini"
+        Return Get_AppPath() & "\" & Get_AppExeName2() & ".ini"
     End Function
 
     ''' <summary>The program's folder, without a trailing separator.</summary>
     Public Function Get_AppPath() As String
         Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
-    End Function
-
-    Public Function Get_AppPath2() As String
-        Return Get_AppPath()
     End Function
 
     ''' <summary>The program's file name without ".exe".</summary>

@@ -122,17 +122,12 @@ Module basDB
         End Try
     End Function
 
-    ''' <summary>Runs a statement (intMode 0) and returns the rows changed, or -1.</summary>
-    Public Function Execute_Query_Compact(ByVal strSQL As String, ByVal intMode As Integer, ByVal ParamArray values As Object()) As Integer
-        Return Execute_Query_Compact2(strSQL, intMode, values)
-    End Function
-
     ''' <summary>
     ''' intMode 1 runs a query and leaves its rows in SqlCeResultSet (returns 0); 0 runs a statement
     ''' and returns the rows changed. A failure shows its message and returns -1. The values are
     ''' passed as the parameters @p0, @p1, ...
     ''' </summary>
-    Public Function Execute_Query_Compact2(ByVal strSQL As String, ByVal intMode As Integer, ByVal ParamArray values As Object()) As Integer
+    Public Function Execute_Query_Compact(ByVal strSQL As String, ByVal intMode As Integer, ByVal ParamArray values As Object()) As Integer
         Try
             If SqlCeResultSet IsNot Nothing AndAlso Not SqlCeResultSet.IsClosed Then SqlCeResultSet.Close()
             SqlCeResultSet = Nothing

@@ -34,7 +34,7 @@ Module basORCA_Group_report
     Public Function Get_Sys() As Integer
         Dim rtn As Integer
         Dim sysINIPath As String
-        Dim tempPath As String = Get_AppPath2()
+        Dim tempPath As String = Get_AppPath()
         Const DEFAULT_STRING As String = ""
         Dim sysReadValue As New System.Text.StringBuilder
         '初期処理
@@ -90,7 +90,7 @@ Module basORCA_Group_report
     Public Function Put_Sys() As Integer
         Dim rtn As Integer
         Dim sysINIPath As String
-        Dim tempPath As String = Get_AppPath2()
+        Dim tempPath As String = Get_AppPath()
         '初期処理
         '一応、EXEと同じフォルダのものを使用
         If tempPath.EndsWith("\") = False Then
@@ -221,7 +221,7 @@ Module basORCA_Group_report
 
             strSQL = "SELECT * FROM グループ ORDER BY No"
 
-            rtn = Execute_Query_Compact2(strSQL, 1)
+            rtn = Execute_Query_Compact(strSQL, 1)
 
             intI = 0
             If SqlCeResultSet IsNot Nothing AndAlso SqlCeResultSet.HasRows Then
@@ -238,7 +238,7 @@ Module basORCA_Group_report
 
             strSQL = "SELECT * FROM グループ患者 ORDER BY No,順番"
 
-            rtn = Execute_Query_Compact2(strSQL, 1)
+            rtn = Execute_Query_Compact(strSQL, 1)
 
             If SqlCeResultSet IsNot Nothing AndAlso SqlCeResultSet.HasRows Then
                 Do While SqlCeResultSet.Read()

@@ -11,7 +11,7 @@ Public Class frmMain
             Exit Sub
         End If
         ' The current date is appended to the group text with no separator.
-        strSFile = Save_FileName("集計表 " & Me.cmbGroup.Text & Date.Today.ToString("yyyy-MM-dd"), Get_AppPath2, strFilter, "保存するファイル名")
+        strSFile = Save_FileName("集計表 " & Me.cmbGroup.Text & Date.Today.ToString("yyyy-MM-dd"), Get_AppPath, strFilter, "保存するファイル名")
         ' An empty name means the dialog was cancelled. In that case nothing is written.
         If strSFile.Length > 0 Then
             intRC = DGV2CSV(Me.dgvData, strSFile)
@@ -58,7 +58,7 @@ Public Class frmMain
         strFooterArray(8) = intWGT(3).ToString("#,0")
         strFooterArray(9) = intWGT(4).ToString("#,0")
         strFooterArray(10) = ""
-        intRC = DGV2EXCEL2(Me.XlsReportCtrl1, Me.dgvData, Get_AppPath2() & "\一覧表.XLS", "一覧表", strHeaderLine, strPrintPage, strPrintArray, 4, strCellPageNumber, strFooterArray, 10, intPreview)
+        intRC = DGV2EXCEL2(Me.XlsReportCtrl1, Me.dgvData, Get_AppPath() & "\一覧表.XLS", "一覧表", strHeaderLine, strPrintPage, strPrintArray, 4, strCellPageNumber, strFooterArray, 10, intPreview)
         For intI = 6 To 8
             Me.dgvData.Columns(intI).DefaultCellStyle.Format = "#,##0"
         Next
@@ -212,10 +212,10 @@ Public Class frmMain
     End Sub
     Private Sub mnuHelpManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpManual.Click
         Try
-            Process.Start(Get_AppPath2() & "\manual.pdf")
+            Process.Start(Get_AppPath() & "\manual.pdf")
         Catch ex As System.ComponentModel.Win32Exception
             ' Mono opens no document by itself: the desktop's opener (xdg-open) does.
-            Process.Start("xdg-open", """" & System.IO.Path.Combine(Get_AppPath2(), "manual.pdf") & """")
+            Process.Start("xdg-open", """" & System.IO.Path.Combine(Get_AppPath(), "manual.pdf") & """")
         End Try
     End Sub
     Private Sub mnuToolDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolDB.Click

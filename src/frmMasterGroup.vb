@@ -155,7 +155,7 @@ Public Class frmMasterGroup
         If intDBType = 1 Then
             wRet = Execute_Query(wSet & wWhere, 0)
         Else
-            wRet = Execute_Query_Compact2(wSet & wWhere, 0)
+            wRet = Execute_Query_Compact(wSet & wWhere, 0)
         End If
         If wRet < 0 Then Exit Sub
 
@@ -319,7 +319,7 @@ Public Class frmMasterGroup
             End With
 
 
-            Set_Data_Compact = Execute_Query_Compact2(strWSQL, 1)
+            Set_Data_Compact = Execute_Query_Compact(strWSQL, 1)
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
             'データが有った時に処理をする

@@ -348,7 +348,7 @@ Public Class frmMasterGroupDetail
                 .Visible = True
             End With
 
-            intResult = Execute_Query_Compact2(strWSQL, 1)
+            intResult = Execute_Query_Compact(strWSQL, 1)
 
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
