@@ -18,7 +18,7 @@ Module basDB
 #Region "iniファイルへの保存"
     Public Function Get_Sys_DBType() As Integer
         Dim sysReadValue As New System.Text.StringBuilder(256)
-        GetPrivateProfileString("DataBase", "DBType", "0", sysReadValue, 256, Get_SysIniPath())
+        GetPrivateProfileString("DataBase", "DBType", "0", sysReadValue, sysReadValue.Capacity, Get_SysIniPath())
         intDBType = CInt(Val(sysReadValue.ToString))
         Return 0
     End Function
@@ -31,13 +31,13 @@ Module basDB
     Public Function Get_SysADO() As Integer
         Dim sysINIPath As String = Get_SysIniPath()
         Dim sysReadValue As New System.Text.StringBuilder(256)
-        GetPrivateProfileString("SQLServer", "Server", "", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("SQLServer", "Server", "", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strDBServer = sysReadValue.ToString
-        GetPrivateProfileString("SQLServer", "DBFile", "", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("SQLServer", "DBFile", "", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strDBFilename = sysReadValue.ToString
-        GetPrivateProfileString("SQLServer", "User", "", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("SQLServer", "User", "", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strDBUser = sysReadValue.ToString
-        GetPrivateProfileString("SQLServer", "Password", "", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("SQLServer", "Password", "", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strDBPassword = sysReadValue.ToString
         Return 0
     End Function
@@ -53,7 +53,7 @@ Module basDB
 
     Public Function Get_Sys_Compact() As Integer
         Dim sysReadValue As New System.Text.StringBuilder(256)
-        GetPrivateProfileString("Compact", "DBFile", "", sysReadValue, 256, Get_SysIniPath())
+        GetPrivateProfileString("Compact", "DBFile", "", sysReadValue, sysReadValue.Capacity, Get_SysIniPath())
         strDBFileNameCE = sysReadValue.ToString
         Return 0
     End Function

@@ -21,17 +21,17 @@ Module basORCA
     Public Function Get_Sys_ORCA2() As Integer
         Dim sysINIPath As String = Get_SysIniPath()
         Dim sysReadValue As New System.Text.StringBuilder(256)
-        GetPrivateProfileString("ORCA", "IPAddress", "", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("ORCA", "IPAddress", "", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strORCAIPAddress = sysReadValue.ToString
-        GetPrivateProfileString("ORCA", "Port", "5432", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("ORCA", "Port", "5432", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strORCAPort = sysReadValue.ToString
-        GetPrivateProfileString("ORCA", "DBName", "orca", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("ORCA", "DBName", "orca", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strORCADBName = sysReadValue.ToString
-        GetPrivateProfileString("ORCA", "User", "orca", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("ORCA", "User", "orca", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strORCAUser = sysReadValue.ToString
-        GetPrivateProfileString("ORCA", "Password", "", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("ORCA", "Password", "", sysReadValue, sysReadValue.Capacity, sysINIPath)
         strORCAPassword = sysReadValue.ToString
-        GetPrivateProfileString("ORCA", "KanjyaCodeLength", "5", sysReadValue, 256, sysINIPath)
+        GetPrivateProfileString("ORCA", "KanjyaCodeLength", "5", sysReadValue, sysReadValue.Capacity, sysINIPath)
         intORCAKanjyaCodeLength = CInt(Val(sysReadValue.ToString))
         Return 0
     End Function
